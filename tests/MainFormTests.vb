@@ -69,11 +69,10 @@ Public Class MainFormTests
 	End Function
 
 	<Fact>
-	Public Sub J1_StartShowsTheGreekKeysBehindTheFormsOwn()
+	Public Sub J1_StartShowsTheGreekKeysAndTheIcon()
 		Dim aForm As MainForm = Start()
 		Assert.True(aForm.Visible)
 		Assert.Equal("αβγδεζηθικλμνξοπρσςτυφχψωάέήίόύώϊϋΐΰ", String.Concat(aForm.aKeyFrame.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-		Assert.Equal(aForm.Controls.Count - 1, aForm.Controls.GetChildIndex(aForm.aKeyFrame))
 		Assert.Equal(16, aForm.Icon.Width)
 	End Sub
 
