@@ -18,9 +18,7 @@ Public Class MainFormTests
 
 	Public Sub New()
 		Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(RegKey, False)
-		Registre.RegValue_Set(RegRoot.HKLM, RegKey, "Installation-1.00", "True")
-		Registre.RegValue_Set(RegRoot.HKLM, RegKey, "Method", "Send-It")
-		Registre.RegValue_Set(RegRoot.HKLM, RegKey, "Input", "Click")
+		Store("Installation-1.00", "True", "Method", "Send-It", "Input", "Click")
 		Environment.SetEnvironmentVariable("IEXPLORE_LOG", Browsed)
 		Console.SetOut(Sent)
 	End Sub
@@ -33,11 +31,16 @@ Public Class MainFormTests
 		IO.File.Delete(Browsed)
 	End Sub
 
-	' Stores the settings given as name, value pairs, then starts MainForm
-	Private Function Start(ByVal ParamArray Settings() As String) As MainForm
+	' Stores the settings given as name, value pairs
+	Private Shared Sub Store(ByVal ParamArray Settings() As String)
 		For i As Integer = 0 To Settings.Length - 1 Step 2
 			Registre.RegValue_Set(RegRoot.HKLM, RegKey, Settings(i), Settings(i + 1))
 		Next
+	End Sub
+
+	' Stores the settings given, then starts MainForm
+	Private Function Start(ByVal ParamArray Settings() As String) As MainForm
+		Store(Settings)
 		Dim aForm As New MainForm
 		aForm.Show()
 		Started.Add(aForm)
