@@ -53,10 +53,10 @@ Public Class MainForm
 
 	'----------- Send Keys functions --------------------------------
 
-	Private Declare Function BringWindowToTop Lib "user32" (ByVal hWnd As Long) As Long
+	Private Declare Function BringWindowToTop Lib "user32" (ByVal hWnd As Integer) As Integer
 	Private Declare Function GetForegroundWindow Lib "user32" () As Integer
 	Private Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As Integer) As Integer
-	Public Declare Function keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long) As Long
+	Public Declare Function keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As Integer) As Integer
 
 	Private Const KEYEVENTF_KEYUP As Integer = &H2
 	Private Const VK_CONTROL As Integer = &H11

@@ -21,16 +21,16 @@ int SetForegroundWindow(int hWnd)
 	return 1;
 }
 
-long long BringWindowToTop(long long hWnd)
+int BringWindowToTop(int hWnd)
 {
-	printf("BringWindowToTop %lld\n", hWnd);
+	printf("BringWindowToTop %d\n", hWnd);
 	fflush(stdout);
 	return hWnd != 0;
 }
 
-long long keybd_event(unsigned char bVk, unsigned char bScan, long long dwFlags, long long dwExtraInfo)
+int keybd_event(unsigned char bVk, unsigned char bScan, int dwFlags, int dwExtraInfo)
 {
-	printf("keybd_event %d %d %lld %lld\n", bVk, bScan, dwFlags, dwExtraInfo);
+	printf("keybd_event %d %d %d %d\n", bVk, bScan, dwFlags, dwExtraInfo);
 	fflush(stdout);
 	return 0;
 }
