@@ -72,7 +72,7 @@ Public Class MainFormTests
 	End Function
 
 	<Fact>
-	Public Sub J1_StartShowsTheGreekKeysAndTheIcon()
+	Public Sub StartShowsTheGreekKeysAndTheIcon()
 		Dim aForm As MainForm = Start()
 		Assert.True(aForm.Visible)
 		Assert.Equal("αβγδεζηθικλμνξοπρσςτυφχψωάέήίόύώϊϋΐΰ", String.Concat(aForm.aKeyFrame.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
@@ -80,7 +80,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J2_FirstRunStoresDefaultsAndThanksOnce()
+	Public Sub FirstRunStoresDefaultsAndThanksOnce()
 		Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(RegKey, False)
 		Start()
 		Assert.Equal("True", Registre.RegValue_Read(RegRoot.HKLM, RegKey, "Installation-1.00"))
@@ -92,7 +92,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J3_ClickOnAGreekKeySendsItsLetterInTheCurrentCase()
+	Public Sub ClickOnAGreekKeySendsItsLetterInTheCurrentCase()
 		Dim aForm As MainForm = Start()
 		Dim aAlpha As Control = Key(aForm, "α")
 		Raise(aAlpha, "OnClick")
@@ -105,7 +105,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J4_CopyPastePutsTheLetterOnTheClipboardAndSendsNoKeys()
+	Public Sub CopyPastePutsTheLetterOnTheClipboardAndSendsNoKeys()
 		Dim aForm As MainForm = Start("Method", "Copy-Paste")
 		Raise(Key(aForm, "ω"), "OnClick")
 		Assert.Equal("ω", Clipboard.GetText())
@@ -113,7 +113,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J5_RollOverSendsOnHoverAndNotOnClick()
+	Public Sub RollOverSendsOnHoverAndNotOnClick()
 		Dim aForm As MainForm = Start("Input", "Roll-Over")
 		Dim aBeta As Control = Key(aForm, "β")
 		Raise(aBeta, "OnMouseHover", EventArgs.Empty)
@@ -125,7 +125,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J6_TheFormsOwnKeysSendTheirCodesAndLightWhilePressed()
+	Public Sub TheFormsOwnKeysSendTheirCodesAndLightWhilePressed()
 		Dim aForm As MainForm = Start()
 		For Each aKey As Label In New Label() {aForm.uiLblButEnter, aForm.uiLblButSpace, aForm.uiLblButBack, aForm.uiLblKomaDot}
 			Raise(aKey, "OnMouseDown")
@@ -141,7 +141,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J7_CapslockTogglesIsStoredAndComesBack()
+	Public Sub CapslockTogglesIsStoredAndComesBack()
 		Dim aForm As MainForm = Start()
 		Assert.False(aForm.aKeyFrame.Capslock)
 		Raise(aForm.uiLblCapslock, "OnClick")
@@ -157,7 +157,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J8_SetupStoresItsChoicesOnOKOnlyAndTheyTakeEffect()
+	Public Sub SetupStoresItsChoicesOnOKOnlyAndTheyTakeEffect()
 		Dim aForm As MainForm = Start()
 		Dim aOK As Boolean
 		Dim aTimer As New Timer With {.Interval = 200}
@@ -182,7 +182,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J9_LinksOpenTheirPagesInTheBrowser()
+	Public Sub LinksOpenTheirPagesInTheBrowser()
 		Dim aForm As MainForm = Start()
 		Dim aLinks() As LinkLabel = {aForm.uiLblVersion, aForm.uiLinkLabel_TV, aForm.uiLinkLabel_Radio}
 		For i As Integer = 0 To aLinks.Length - 1
@@ -194,7 +194,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J10_ActivationHandsTheForegroundBackToTheWindowUnderIt()
+	Public Sub ActivationHandsTheForegroundBackToTheWindowUnderIt()
 		Dim aForm As MainForm = Start()
 		SetForegroundWindow(42)
 		Raise(aForm.uiLblVersion, "OnMouseMove")
@@ -205,7 +205,7 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Public Sub J11_DragKeepsTheFormUnderTheMouse()
+	Public Sub DragKeepsTheFormUnderTheMouse()
 		Dim aForm As MainForm = Start()
 		Dim aRect As IntPtr = Runtime.InteropServices.Marshal.AllocHGlobal(16)
 		Runtime.InteropServices.Marshal.Copy(New Integer() {120, 80, 916, 230}, 0, aRect, 4)
