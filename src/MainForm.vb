@@ -76,7 +76,7 @@ Public Class MainForm
 
 #Region " Code for KeyFrame stuff"
 
-	Private Sub uiLblInternet_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles uiLblVersion.LinkClicked
+	Private Sub uiLblVersion_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles uiLblVersion.LinkClicked
 		Process.Start("iexplore.exe", "http://solmeza.example/greek/index.html")
 	End Sub
 
